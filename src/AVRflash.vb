@@ -1,0 +1,763 @@
+''' <summary>
+''' Each command is sent through frmMain.comm and then waits for a reply. Most commands count a CR
+''' (13) in the reply as success.
+''' </summary>
+Public Class AVRflash
+
+#Region "Constants"
+    ''' <summary>
+    ''' Loaded into timerVarPub and timerVar at the start of every reply wait.
+    ''' </summary>
+    Private Const DEFAULT_TIMEOUT_VALUE As Integer = 20         'Timeout value for commands to be sent and answered
+
+    'Memory constants
+
+    Private Const AVR_FLASH_START As Integer = &H0          'Start of flash memory range
+    Private Const AVR_FLASH_END As Integer = &H0            'End of flash memory range
+    Private Const MEM_PROGRESS_GRANULARITY As Integer = 100     'Update the progress bar every n byte
+
+    'ASCII control characters
+    Private Const CR As Integer = &HD       ' set to 13
+
+#End Region
+
+#Region "Member Variables"
+
+    ''' <summary>
+    ''' New Long starts at 0. The code treats only -1 as an unset page size.
+    ''' </summary>
+    Private pagesize As New Long
+    ''' <summary>
+    ''' Holds one character per byte address, bounded by size in getData and setData.
+    ''' </summary>
+    Private data() As Char
+    Private start As Long
+    Private _end As Long
+    Private size As Long
+
+    Dim rxByteArray() As Byte   'Byte array whose incoming data will return the data
+    Dim _myRxBuf As String
+
+    Public Property myRxBuf() As String
+        Get
+            Return _myRxBuf
+        End Get
+        Set(value As String)
+            _myRxBuf = value
+        End Set
+    End Property
+
+    Function getByteArray() As Byte()
+
+        Dim rxByteBuf As New System.Text.StringBuilder("")
+
+        ' Clearing _myRxBuf first means it holds only this reply.
+        flushTX()
+        frmMain.timerVarPub = DEFAULT_TIMEOUT_VALUE     'set how long the waiting for a response should be
+        frmMain.timerVar = DEFAULT_TIMEOUT_VALUE
+        frmMain.Timer1.Start()                  'Start the Timer
+        frmMain.Timer1.Enabled = True           'enable timeout feature
+
+        Do
+            If frmMain.comm.Type = LibSerialUsbAdapter.CommManager.MessageType.Incoming Then
+                _myRxBuf &= frmMain.comm.Message    'Add the received chars to the Buffer
+                Select Case frmMain.comm.Message
+                    ' CR characters go into _myRxBuf but never into the returned bytes.
+                    Case Chr(13)
+                    Case Else
+                        rxByteBuf.Append(frmMain.comm.Message)
+                End Select
+            End If
+
+            ' Once any non-CR character is buffered, timerVarPub is zeroed and the loop exits
+            ' after this pass. The reply is whatever arrived before that point.
+            If rxByteBuf.Length > 0 Then
+                frmMain.timerVarPub = 0
+            End If
+
+            ' Without this, queued Windows messages would not be processed while the loop polls.
+            System.Windows.Forms.Application.DoEvents()       'Work in the Message Queue
+        Loop While frmMain.timerVarPub > 0
+        frmMain.Timer1.Enabled = False          'disable timeout feature
+        ' An empty reply gives a zero-length array. setAddress and the version readers check
+        ' Length before indexing.
+        Return StrToByteArray(rxByteBuf.ToString)
+    End Function
+
+    Function sendByte(ByVal sendString) As Object
+
+        frmMain.comm.CurrentTransmissionType = LibSerialUsbAdapter.CommManager.TransmissionType.Text     'Set Transmission mode to Text
+        frmMain.comm.Message = sendString
+        frmMain.comm.WriteData(sendString)
+        flushTX()
+
+        Return 0
+    End Function
+
+    Function sendByteHex(ByVal sendString) As Object
+
+        frmMain.comm.CurrentTransmissionType = LibSerialUsbAdapter.CommManager.TransmissionType.Hex     'Set Transmission mode to Hex
+        frmMain.comm.Message = sendString
+        frmMain.comm.WriteData(sendString)
+        ' Text mode is restored so that later sends default to text.
+        frmMain.comm.CurrentTransmissionType = LibSerialUsbAdapter.CommManager.TransmissionType.Text     'Set Transmission mode to Text
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Clears only the receive text buffer; nothing is sent.
+    ''' </summary>
+    Function flushTX() As Object
+        _myRxBuf = ""
+        Return 0
+    End Function
+
+    Public Function enterProgrammingMode() As Boolean
+        sendByte("P")                           'enter programming mode command
+        flushTX()
+        rxByteArray = getByteArray()                                'read the response of the programmer
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Entering programming mode failed! Programmer did not return CR after 'P'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function leaveProgrammingMode() As Boolean
+        flushTX()
+        sendByte("L")                           'leave programming mode command
+        rxByteArray = getByteArray()                              'leaving successful?
+        ' The check uses a second reply, not rxByteArray, so this waits for a further answer.
+        If getByteArray()(0) <> CR Then
+            MessageBox.Show("Leaving programming mode failed! Programmer did not return CR after 'L'-command.")
+            Return False
+        End If
+
+        Return True
+    End Function
+
+    Public Function chipErase() As Boolean
+        sendByte("e")                           'erase the chip - otherwise writing would fail!
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Chip erase failed! Programmer did not return CR after 'e'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function readOSCCAL(ByVal pos, ByVal value) As Boolean
+        'Send OSCCAL read command
+        sendByte(".")
+        sendByte(&H38)
+        sendByte(&H0)
+        sendByte(pos)
+        sendByte(&H0)
+
+        flushTX()
+        rxByteArray = getByteArray()
+        ' Byte 0 of the reply is the value and byte 1 the CR.
+        value = rxByteArray(0)
+        If rxByteArray(1) <> CR Then
+            MessageBox.Show("OSCCAL value readout failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function readSignature(ByRef sig0, ByRef sig1, ByRef sig2) As Boolean
+        sendByte("s")
+        flushTX()
+        rxByteArray = getByteArray()
+        ' The signature bytes arrive in the order sig2, sig1, sig0.
+        sig2 = rxByteArray(0)
+        sig1 = rxByteArray(1)
+        sig0 = rxByteArray(2)
+    End Function
+
+    Public Function checkSignature(ByVal sig0 As Long, ByVal sig1 As Long, ByVal sig2 As Long) As Boolean
+
+        Dim signature(3) As Byte
+
+        readSignature(signature(1), signature(2), signature(3))
+
+        If signature(0) <> sig0 Or signature(1) <> sig1 Or signature(2) Or sig2 Then
+        End If
+
+        Return True
+    End Function
+
+
+    '#########Flash with pagesize untested!########################
+    Public Function writeFlashByte(ByVal address, ByVal value) As Boolean
+        ' setAddress sends 16 bits of word address. 128 * 1024 bytes is 65536 words, so the
+        ' highest word address 0xFFFF still fits.
+        If address >= 128 * 1024 Then
+            MessageBox.Show("Flash addresses above 128k are currently not supported!")
+            Return False
+        End If
+        setAddress(address >> 1)
+        ' The byte not being written is set to 0xFF so it stays unprogrammed. For example, value
+        ' 0x3C at an odd address becomes 0x3CFF (low 0xFF, high 0x3C).
+        If address And 1 Then
+            value = value << 8 Or &HFF                  'If responsible bank is depaged, set this value
+        Else
+            ' At an even address, 0x3C becomes 0xFF3C (low 0x3C, high 0xFF).
+            value += &HFF00                 'Otherwise, align the value for an iob-write
+        End If
+        writeFlashLowByte(value And &HFF)     'Set lower value of the 16bit word
+        writeFlashHighByte(value >> 8)      'and higher value
+        'if the flag "pagesize" is set (which has to be done by the programmer), 
+        If pagesize <> -1 Then
+            ' The page is written using the address of the word just loaded.
+            setAddress(address >> 1)
+            writeFlashPage()
+        End If
+        Return True
+    End Function
+    '###################################################################
+
+    '#########EEPROM untested!########################
+    Public Function writeEEPROMByte(ByVal address As Long, ByVal value As Long) As Boolean
+        ' EEPROM is byte addressed and is not shifted, so the 16-bit address limits it to 64K.
+        If address >= 64 * 1024 Then
+            MessageBox.Show("EEPROM addresses above 64k are currently not supported!")
+            Return False
+        End If
+        setAddress(address)
+        sendByte("D")                           'Begin EEPROM write
+        sendByteHex(value)
+
+        flushTX()
+        rxByteArray = getByteArray()
+
+        If getByteArray()(0) <> CR Then
+            MessageBox.Show("Writing byte to EEPROM failed! Programmer did not return CR after 'D'-command.")
+            Return False
+        End If
+
+        Return True
+    End Function
+    '###################################################################
+
+    Public Function writeFlash() As Boolean
+        If pagesize = -1 Then
+            MessageBox.Show("Programmer pagesize is not set!")
+            Return False
+        End If
+        Dim pagemode As Boolean
+        Dim addresses As Long = 0
+        Dim lowAddr As Long
+        Dim end_ As Long = 0
+        Dim myAddress As Long
+        Dim tempAddr As Long
+
+        ' A 'Y' reply means the programmer increments the address after each access, so setAddress
+        ' is only needed once.
+        sendByte("a")                           'Check for address autoincrement
+        flushTX()
+        rxByteArray = getByteArray()
+        If getByteArray()(0) = Asc("Y") Then
+            pagemode = True
+        Else
+            pagemode = False
+        End If
+
+        'Align the address
+        myAddress = addresses >> 1
+        setAddress(myAddress)
+
+        tempAddr = addresses
+        ' An odd start address loads 0xFF as the low byte and puts the first data byte in the high
+        ' byte of that word.
+        If tempAddr And 1 Then
+            'Address is no multiple of 2 --> writing only the first byte of (first) word
+            writeFlashLowByte(&HFF)
+            writeFlashHighByte(getData(tempAddr))
+            tempAddr += 1
+
+            If pagesize <> -1 Then
+                If Not (tempAddr Mod pagesize) Then         'End of page
+                    ' The page is written at the last word loaded, then the address is moved on to
+                    ' the next word.
+                    setAddress((tempAddr - 1) >> 1) 'Set address to last read
+                    writeFlashPage()                'Write the page
+                    setAddress(tempAddr >> 1)       'Set channel back to current address
+                End If
+            End If
+        End If
+
+        'Address is aligned to two bytes, the word can be written without problems
+        Do
+            If pagemode = False Then
+                setAddress(tempAddr >> 1)       'If Flashaddress is not automatically incremented, reset the address
+            End If
+            ' The body always runs once, even when end_ equals the start, because the condition is
+            ' tested at the bottom.
+            writeFlashLowByte(getData(tempAddr))        'Write the low...
+            writeFlashHighByte(getData(tempAddr + 1))   '. and high byte
+            tempAddr += 2                               'Increment the address for the writer
+
+            If tempAddr Mod MEM_PROGRESS_GRANULARITY = 0 Then
+            End If
+
+            If pagesize <> -1 Then                          'If the pagesize is set...
+                If tempAddr Mod pagesize = 0 Then           '...and the page ends here...                
+                    ' For example, with pagesize 128 and tempAddr reaching 128, page 63 holds
+                    ' bytes 126 and 127. After writing, the address returns to word 64.
+                    setAddress((tempAddr - 2) >> 1)         '...go to the last address...
+                    writeFlashPage()                        '...write the page...
+                    setAddress(tempAddr >> 1)               '...and go back to current address
+                End If
+            End If
+        Loop While tempAddr < end_
+
+        ' tempAddr equal to end_ means one trailing byte is left. It is loaded as the low byte
+        ' with 0xFF as the high byte.
+        If tempAddr = end_ Then
+            writeFlashLowByte(getData(tempAddr))            'Overwritten, we only can write the low-byte of the last flash-address and set the high byte to 0xFF
+            writeFlashHighByte(&HFF)
+        End If
+
+        If pagesize <> -1 Then
+            ' end_ is the last byte address, so end_ + 1 is the byte count. For example, end_ =
+            ' 299 with pagesize 128 gives 300 Mod 128 = 44, a partial page that still needs
+            ' writing.
+            If tempAddr = end_ Or (end_ + 1) Mod pagesize <> 0 Then 'Not issued, so correct here
+                setAddress((tempAddr - 2) >> 1)         '...go to the last address...
+                writeFlashPage()                        '...write the page...
+            End If
+        End If
+        Return True
+    End Function
+
+    Public Function readFlash() As Boolean
+        ' This only warns and carries on, because nothing below uses pagesize.
+        If pagesize = -1 Then
+            MessageBox.Show("Programmer pagesize is not set!")
+        End If
+        Dim pagemode As Boolean
+        Dim addresses As Long = 0
+        Dim lowAddr As Long
+        Dim end_ As Long = 0
+        Dim data As Char
+        Dim myAddress As Long
+        Dim tempAddr As Long
+
+        sendByte("a")                           'Check for address autoincrement
+        flushTX()
+        rxByteArray = getByteArray()
+        If getByteArray()(0) = Asc("Y") Then
+            pagemode = True
+        Else
+            pagemode = False
+        End If
+
+        'Reset flash address to 0
+        myAddress = addresses >> 1                      'shift address right by one: one programmer address = 2 flash-addresses
+        setAddress(myAddress)                           'set programmer to flash-address
+
+        tempAddr = addresses                            'save the active flash-address in tempAddress
+        If tempAddr And 1 Then                          'if the address is odd
+            ' An odd start reads one word and keeps only byte 0, stored at the odd address.
+            sendByte("R")                               'read one byte from Flash
+            flushTX()
+            rxByteArray = getByteArray()
+            data = System.Convert.ToChar(rxByteArray(0))
+            setData(tempAddr, data)                     'and store it at the address saved before
+            tempAddr += 1                               'set address counter one up
+        End If
+
+        Do
+            If pagemode = False Then                    'If not, reset the address
+                setAddress(tempAddr >> 1)
+            End If
+
+            sendByte("R")                               'send read-command to programmer
+            flushTX()
+            rxByteArray = getByteArray()                  'and get response
+            ' The reply carries the high byte first. Byte 0 is stored at the odd address tempAddr
+            ' + 1 and byte 1 at the even address tempAddr.
+            data = System.Convert.ToChar(rxByteArray(0))               'saving the low-byte
+            setData(tempAddr + 1, data)                 'and high-byte of current flash-address
+            data = System.Convert.ToChar(rxByteArray(1))
+            setData(tempAddr, data)
+            tempAddr += 2                               'increment the address counter for the reader
+
+            If tempAddr Mod MEM_PROGRESS_GRANULARITY = 0 Then
+            End If
+
+        Loop While tempAddr < end_                      'until the last address is read out
+
+        If tempAddr = end_ Then                         'if the last address isn't read yet
+            sendByte("R")                               'read low-byte of the last address
+            flushTX()
+            rxByteArray = getByteArray()
+            data = System.Convert.ToChar(rxByteArray(0))                   'save it
+            setData(tempAddr - 1, data)
+        End If
+        Return True
+    End Function
+
+    Public Function writeEEPROM() As Boolean
+        Dim pagemode As Boolean
+        Dim addresses As Long = 0
+        Dim lowAddr As Long
+        Dim end_ As Long = 0
+        Dim myAddress As Long
+        Dim tempAddr As Long
+
+        sendByte("a")                           'Check for address autoincrement
+        flushTX()
+        rxByteArray = getByteArray()
+        If getByteArray()(0) = Asc("Y") Then
+            pagemode = True
+        Else
+            pagemode = False
+        End If
+
+        ' EEPROM addresses are bytes, so unlike flash there is no shift by one.
+        myAddress = addresses
+
+        setAddress(myAddress)
+        tempAddr = addresses
+        ' end_ is inclusive. The loop handles end_ - addresses + 1 bytes, and with both at 0 it
+        ' still writes one byte.
+        Do
+            If pagemode = False Then
+                setAddress(tempAddr)
+            End If
+
+            sendByte("D")                           'Begin EEPROM write
+
+            sendByte(getData(tempAddr))
+            flushTX()
+            rxByteArray = getByteArray()
+
+            If getByteArray()(0) <> CR Then
+                MessageBox.Show("Writing byte to EEPROM failed! Programmer did not return CR after 'D'-command.")
+                Return False
+            End If
+
+            If tempAddr Mod MEM_PROGRESS_GRANULARITY = 0 Then   'update the progress bar only every MEM_PROGRESS_GRANULARITY iterations
+            End If
+            tempAddr += 1
+        Loop While tempAddr <= end_
+        Return True
+    End Function
+
+    Public Function readEEPROM() As Boolean
+        Dim pagemode As Boolean
+        Dim addresses As Long = 0
+        Dim lowAddr As Long
+        Dim end_ As Long = 0
+        Dim data As Char
+        Dim myAddress As Long
+        Dim tempAddr As Long
+
+
+        sendByte("a")                           'Check for address autoincrement
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray(0) = Asc("Y") Then
+            pagemode = True
+        Else
+            pagemode = False
+        End If
+
+        myAddress = addresses
+        setAddress(myAddress)
+        tempAddr = addresses
+
+        Do
+            If pagemode = False Then
+                setAddress(tempAddr)
+            End If
+            ' 'd' reads one byte at the current address, which advances automatically in pagemode.
+            sendByte("d")
+            flushTX()
+            rxByteArray = getByteArray()
+            data = System.Convert.ToChar(rxByteArray(0))
+            setData(tempAddr, data)
+            If tempAddr Mod MEM_PROGRESS_GRANULARITY = 0 Then               'update the progress bar only every MEM_PROGRESS_GRANULARITY iterations
+            End If
+            tempAddr += 1                                                                   'Update the address
+        Loop While tempAddr <= end_
+        Return True
+    End Function
+
+    Public Function readEEPROMByte() As Byte
+        sendByte("d")
+        flushTX()
+        rxByteArray = getByteArray()
+        Return getByteArray()(0)
+    End Function
+
+    Public Function writeLockBits(ByVal bits) As Boolean
+        'Send the lock-bit setup command
+        sendByte(".")
+        ' The four bytes after '.' form one AVR serial programming instruction, with the data in
+        ' the last byte.
+        sendByte(&HAC)
+        sendByte(&HE0)
+        sendByte(&H0)
+        sendByte(bits)
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Writing lock bits failed! Programmer did not return CR after '.'-command.")
+            Return False            'No success
+        End If
+        Return True                 'Bits set
+    End Function
+
+    Public Function readLockBits(ByRef bits) As Boolean
+        'Send the lock-bit read command
+        sendByte(".")
+        sendByte(&H58)
+        sendByte(&H0)
+        sendByte(&H0)
+        sendByte(&H0)
+        flushTX()
+        rxByteArray = getByteArray()
+        ' The lock value comes from the first reply, and the CR is checked in a separate second
+        ' reply. The fuse readers take both from one reply.
+        bits = rxByteArray(0)
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Lock byte readout failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function writeFuseBits(ByVal bits As Long) As Boolean
+        'Send the low-byte fuse setup command
+        sendByte(".")
+        sendByte(&HAC)
+        sendByte(&HA0)
+        sendByte(&H0)
+        ' The low fuse goes first. For example, bits = &HD9E1 sends &HE1 here and &HD9 as the high
+        ' fuse.
+        sendByte(bits And &HFF)
+        flushTX()
+
+        ' The high fuse is only sent if the low fuse was acknowledged.
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Low fuse byte programming failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        'Send the high-byte fuse setup command
+        sendByte(".")
+        sendByte(&HAC)
+        sendByte(&HA8)
+        sendByte(&H0)
+        ' This is not masked, so bits must fit in 16 bits or more than 8 bits are passed on.
+        sendByte(bits >> 8)
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("High fuse byte programming failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function readFuseBits(ByRef bits) As Boolean
+        Dim bits1 As Byte
+        Dim bits2 As Byte
+
+        'Send the low-byte fuse read command
+        sendByte(".")
+        sendByte(&H50)
+        sendByte(&H0)
+        sendByte(&H0)
+        sendByte(&H0)
+        flushTX()
+        rxByteArray = getByteArray()
+        bits1 = rxByteArray(0)
+        If rxByteArray(1) <> CR Then
+            MessageBox.Show("Low fuse byte readout failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+
+        'Send the high-byte fuse read command
+        sendByte(".")
+        sendByte(&H58)
+        sendByte(&H8)
+        sendByte(&H0)
+        sendByte(&H0)
+        flushTX()
+        rxByteArray = getByteArray()
+        bits2 = rxByteArray(0)
+
+        If rxByteArray(1) <> CR Then
+            MessageBox.Show("Low fuse byte readout failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        bits = 0
+        Return True
+    End Function
+
+    Public Function writeExtendedFuseBits(ByVal bits) As Boolean
+        'Send the extended fuse setup command
+        sendByte(".")
+        sendByte(&HAC)
+        sendByte(&HA4)
+        sendByte(&H0)
+        sendByte(bits)
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray(1) <> CR Then
+            MessageBox.Show("Extended fuse byte programming failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function readExtendedFuseBits(ByRef bits) As Boolean
+        'Send the extended fuse read command
+        sendByte(".")
+        sendByte(&H50)
+        sendByte(&H8)
+        sendByte(&H0)
+        sendByte(&H0)
+        flushTX()
+        rxByteArray = getByteArray()
+        bits = rxByteArray(0)
+
+        If rxByteArray(1) <> CR Then
+            MessageBox.Show("Extended fuse byte readout failed! Programmer did not return CR after '.'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    Public Function programmerSoftwareVersion(ByRef major, ByRef minor) As Boolean
+        sendByte("V")
+        flushTX()
+        rxByteArray = getByteArray()
+        ' With fewer than two reply bytes, major and minor keep the caller's values and True is
+        ' still returned.
+        If rxByteArray.Length > 1 Then
+            major = rxByteArray(0)
+            minor = rxByteArray(1)
+        End If
+        Return True
+    End Function
+
+    Public Function programmerHardwareVersion(ByRef major, ByRef minor) As Boolean
+        sendByte("v")
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray.Length > 1 Then
+            major = rxByteArray(0)
+            minor = rxByteArray(1)
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The address is split into two bytes, for example 0x1234 into 0x12 and 0x34. Failure is only
+    ''' shown in a message box; callers continue either way.
+    ''' </summary>
+    Public Function setAddress(ByVal address As Long)
+        sendByte("A")                            'Send address setup command                
+        Dim highbyte As Int32 = address >> 8
+        Dim lowbyte As Int32 = address And &HFF  'Split up 16bit address...
+        sendByteHex(highbyte)               '...into low and high byte
+        sendByteHex(lowbyte)                '...and send that to programmer
+        flushTX()                       'Get the response
+        rxByteArray = getByteArray()
+        If rxByteArray.Length > 0 Then
+            If rxByteArray(0) <> CR Then
+                MessageBox.Show("Setting address for programming operations failed! Programmer did not return CR after 'A'-command. ")
+            End If
+        Else
+            MessageBox.Show("Setting address for programming operations failed! Programmer did not return CR after 'A'-command. ")
+        End If
+
+        Return 0
+    End Function
+
+
+    ''' <summary>
+    ''' Both paths return 0, so a failed load shows only through the message box.
+    ''' </summary>
+    Function writeFlashLowByte(ByVal value) As Object
+
+        sendByte("c")                        'Send load flash low byte command
+        sendByte(value)
+
+        flushTX()                   'READING AS TEXT, WAIT FOR A RETURN 
+        rxByteArray = getByteArray()
+
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Writing Flash low byte failed! Programmer did not return CR after 'c'-command.")
+            Return 0
+        End If
+        Return 0
+    End Function
+
+    Function writeFlashHighByte(ByVal value) As Object
+
+        sendByte("C")                        'Send load flash high byte command
+        sendByte(value)
+
+        flushTX()                   'READING AS TEXT, WAIT FOR A RETURN 
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Writing Flash high byte failed! Programmer did not return CR after 'C'-command.")
+            Return 0
+        End If
+        Return 0
+    End Function
+
+    Function writeFlashPage() As Object
+        sendByte("m")
+
+        flushTX()
+        rxByteArray = getByteArray()
+        If rxByteArray(0) <> CR Then
+            MessageBox.Show("Writing Flash page failed! Programmer did not return CR after 'm'-command.")
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Out-of-range addresses return -1 after the message. Otherwise the character code at that
+    ''' byte address is returned.
+    ''' </summary>
+    Public Function getData(ByVal address As Long) As Long
+        If address < 0 Or address >= size Then
+            MessageBox.Show("Address outside legal range!")
+            Return -1
+        End If
+        Return System.Convert.ToInt32(data(address))
+    End Function
+
+    Function setData(ByVal address As Long, ByVal value As Char) As Object
+        If address < 0 Or address >= size Then
+            MessageBox.Show("Address outside legal range!")
+        End If
+
+        data(address) = value.ToString()
+
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' ASCIIEncoding replaces every character above 0x7F with '?' (0x3F), so a reply byte only
+    ''' comes through intact when it is in the range 0x00 to 0x7F.
+    ''' </summary>
+    Public Shared Function StrToByteArray(ByVal str As String) As Byte()
+        Dim encoding As New System.Text.ASCIIEncoding()
+        Return encoding.GetBytes(str)
+    End Function
+
+#End Region
+
+End Class
