@@ -54,7 +54,7 @@ Public Class CommManager
             poll.Start()
         Catch ex As Exception
             port = Nothing
-            MessageBox.Show(ex.Message, PortName)
+            MessageBox.Show(PortName & ": " & ex.Message)
         End Try
     End Sub
 
