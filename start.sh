@@ -4,8 +4,4 @@ set -e
 cd "$(dirname "$0")"
 dotnet build src/TorteVan.vbproj -nologo -v q
 source stubs/serial-line.sh
-cd src/bin/Debug/net48
-export MONO_IOMAP=all
-run="env LD_PRELOAD=$SHIM mono TorteVan.exe"
-if [ -z "${DISPLAY:-}" ]; then run="xvfb-run -a $run"; fi
-$run
+run_mono src/bin/Debug/net48/TorteVan.exe
