@@ -24,9 +24,9 @@ Public Class AVRflash
 #Region "Member Variables"
 
     ''' <summary>
-    ''' New Long starts at 0. The code treats only -1 as an unset page size.
+    ''' Starts at -1, which the code treats as an unset page size.
     ''' </summary>
-    Private pagesize As New Long
+    Private pagesize As Long = -1
     ''' <summary>
     ''' Holds one character per byte address, bounded by size in getData and setData.
     ''' </summary>
@@ -62,14 +62,14 @@ Public Class AVRflash
             If frmMain.comm.Type = LibSerialUsbAdapter.CommManager.MessageType.Incoming Then
                 _myRxBuf &= frmMain.comm.Message    'Add the received chars to the Buffer
                 Select Case frmMain.comm.Message
-                    ' CR characters go into _myRxBuf but never into the returned bytes.
-                    Case Chr(13)
+                    ' An empty message adds nothing; a bare CR acknowledgement is returned too.
+                    Case ""
                     Case Else
                         rxByteBuf.Append(frmMain.comm.Message)
                 End Select
             End If
 
-            ' Once any non-CR character is buffered, timerVarPub is zeroed and the loop exits
+            ' Once any character is buffered, timerVarPub is zeroed and the loop exits
             ' after this pass. The reply is whatever arrived before that point.
             If rxByteBuf.Length > 0 Then
                 frmMain.timerVarPub = 0
@@ -127,8 +127,7 @@ Public Class AVRflash
         flushTX()
         sendByte("L")                           'leave programming mode command
         rxByteArray = getByteArray()                              'leaving successful?
-        ' The check uses a second reply, not rxByteArray, so this waits for a further answer.
-        If getByteArray()(0) <> CR Then
+        If rxByteArray(0) <> CR Then
             MessageBox.Show("Leaving programming mode failed! Programmer did not return CR after 'L'-command.")
             Return False
         End If
@@ -147,7 +146,7 @@ Public Class AVRflash
         Return True
     End Function
 
-    Public Function readOSCCAL(ByVal pos, ByVal value) As Boolean
+    Public Function readOSCCAL(ByVal pos, ByRef value) As Boolean
         'Send OSCCAL read command
         sendByte(".")
         sendByte(&H38)
@@ -174,15 +173,17 @@ Public Class AVRflash
         sig2 = rxByteArray(0)
         sig1 = rxByteArray(1)
         sig0 = rxByteArray(2)
+        Return True
     End Function
 
     Public Function checkSignature(ByVal sig0 As Long, ByVal sig1 As Long, ByVal sig2 As Long) As Boolean
 
         Dim signature(3) As Byte
 
-        readSignature(signature(1), signature(2), signature(3))
+        readSignature(signature(0), signature(1), signature(2))
 
-        If signature(0) <> sig0 Or signature(1) <> sig1 Or signature(2) Or sig2 Then
+        If signature(0) <> sig0 Or signature(1) <> sig1 Or signature(2) <> sig2 Then
+            Return False
         End If
 
         Return True
@@ -206,8 +207,8 @@ Public Class AVRflash
             ' At an even address, 0x3C becomes 0xFF3C (low 0x3C, high 0xFF).
             value += &HFF00                 'Otherwise, align the value for an iob-write
         End If
-        writeFlashLowByte(value And &HFF)     'Set lower value of the 16bit word
-        writeFlashHighByte(value >> 8)      'and higher value
+        If Not writeFlashLowByte(value And &HFF) Then Return False     'Set lower value of the 16bit word
+        If Not writeFlashHighByte(value >> 8) Then Return False      'and higher value
         'if the flag "pagesize" is set (which has to be done by the programmer), 
         If pagesize <> -1 Then
             ' The page is written using the address of the word just loaded.
@@ -232,7 +233,7 @@ Public Class AVRflash
         flushTX()
         rxByteArray = getByteArray()
 
-        If getByteArray()(0) <> CR Then
+        If rxByteArray(0) <> CR Then
             MessageBox.Show("Writing byte to EEPROM failed! Programmer did not return CR after 'D'-command.")
             Return False
         End If
@@ -247,9 +248,9 @@ Public Class AVRflash
             Return False
         End If
         Dim pagemode As Boolean
-        Dim addresses As Long = 0
+        Dim addresses As Long = start
         Dim lowAddr As Long
-        Dim end_ As Long = 0
+        Dim end_ As Long = _end
         Dim myAddress As Long
         Dim tempAddr As Long
 
@@ -258,7 +259,7 @@ Public Class AVRflash
         sendByte("a")                           'Check for address autoincrement
         flushTX()
         rxByteArray = getByteArray()
-        If getByteArray()(0) = Asc("Y") Then
+        If rxByteArray(0) = Asc("Y") Then
             pagemode = True
         Else
             pagemode = False
@@ -273,8 +274,8 @@ Public Class AVRflash
         ' byte of that word.
         If tempAddr And 1 Then
             'Address is no multiple of 2 --> writing only the first byte of (first) word
-            writeFlashLowByte(&HFF)
-            writeFlashHighByte(getData(tempAddr))
+            If Not writeFlashLowByte(&HFF) Then Return False
+            If Not writeFlashHighByte(getData(tempAddr)) Then Return False
             tempAddr += 1
 
             If pagesize <> -1 Then
@@ -295,8 +296,8 @@ Public Class AVRflash
             End If
             ' The body always runs once, even when end_ equals the start, because the condition is
             ' tested at the bottom.
-            writeFlashLowByte(getData(tempAddr))        'Write the low...
-            writeFlashHighByte(getData(tempAddr + 1))   '. and high byte
+            If Not writeFlashLowByte(getData(tempAddr)) Then Return False        'Write the low...
+            If Not writeFlashHighByte(getData(tempAddr + 1)) Then Return False   '. and high byte
             tempAddr += 2                               'Increment the address for the writer
 
             If tempAddr Mod MEM_PROGRESS_GRANULARITY = 0 Then
@@ -316,8 +317,8 @@ Public Class AVRflash
         ' tempAddr equal to end_ means one trailing byte is left. It is loaded as the low byte
         ' with 0xFF as the high byte.
         If tempAddr = end_ Then
-            writeFlashLowByte(getData(tempAddr))            'Overwritten, we only can write the low-byte of the last flash-address and set the high byte to 0xFF
-            writeFlashHighByte(&HFF)
+            If Not writeFlashLowByte(getData(tempAddr)) Then Return False            'Overwritten, we only can write the low-byte of the last flash-address and set the high byte to 0xFF
+            If Not writeFlashHighByte(&HFF) Then Return False
         End If
 
         If pagesize <> -1 Then
@@ -338,9 +339,9 @@ Public Class AVRflash
             MessageBox.Show("Programmer pagesize is not set!")
         End If
         Dim pagemode As Boolean
-        Dim addresses As Long = 0
+        Dim addresses As Long = start
         Dim lowAddr As Long
-        Dim end_ As Long = 0
+        Dim end_ As Long = _end
         Dim data As Char
         Dim myAddress As Long
         Dim tempAddr As Long
@@ -348,7 +349,7 @@ Public Class AVRflash
         sendByte("a")                           'Check for address autoincrement
         flushTX()
         rxByteArray = getByteArray()
-        If getByteArray()(0) = Asc("Y") Then
+        If rxByteArray(0) = Asc("Y") Then
             pagemode = True
         Else
             pagemode = False
@@ -394,24 +395,24 @@ Public Class AVRflash
             sendByte("R")                               'read low-byte of the last address
             flushTX()
             rxByteArray = getByteArray()
-            data = System.Convert.ToChar(rxByteArray(0))                   'save it
-            setData(tempAddr - 1, data)
+            data = System.Convert.ToChar(rxByteArray(1))                   'save it
+            setData(tempAddr, data)
         End If
         Return True
     End Function
 
     Public Function writeEEPROM() As Boolean
         Dim pagemode As Boolean
-        Dim addresses As Long = 0
+        Dim addresses As Long = start
         Dim lowAddr As Long
-        Dim end_ As Long = 0
+        Dim end_ As Long = _end
         Dim myAddress As Long
         Dim tempAddr As Long
 
         sendByte("a")                           'Check for address autoincrement
         flushTX()
         rxByteArray = getByteArray()
-        If getByteArray()(0) = Asc("Y") Then
+        If rxByteArray(0) = Asc("Y") Then
             pagemode = True
         Else
             pagemode = False
@@ -435,7 +436,7 @@ Public Class AVRflash
             flushTX()
             rxByteArray = getByteArray()
 
-            If getByteArray()(0) <> CR Then
+            If rxByteArray(0) <> CR Then
                 MessageBox.Show("Writing byte to EEPROM failed! Programmer did not return CR after 'D'-command.")
                 Return False
             End If
@@ -449,9 +450,9 @@ Public Class AVRflash
 
     Public Function readEEPROM() As Boolean
         Dim pagemode As Boolean
-        Dim addresses As Long = 0
+        Dim addresses As Long = start
         Dim lowAddr As Long
-        Dim end_ As Long = 0
+        Dim end_ As Long = _end
         Dim data As Char
         Dim myAddress As Long
         Dim tempAddr As Long
@@ -491,7 +492,7 @@ Public Class AVRflash
         sendByte("d")
         flushTX()
         rxByteArray = getByteArray()
-        Return getByteArray()(0)
+        Return rxByteArray(0)
     End Function
 
     Public Function writeLockBits(ByVal bits) As Boolean
@@ -521,11 +522,9 @@ Public Class AVRflash
         sendByte(&H0)
         flushTX()
         rxByteArray = getByteArray()
-        ' The lock value comes from the first reply, and the CR is checked in a separate second
-        ' reply. The fuse readers take both from one reply.
+        ' Like the fuse readers, the lock value and the CR come in one reply.
         bits = rxByteArray(0)
-        rxByteArray = getByteArray()
-        If rxByteArray(0) <> CR Then
+        If rxByteArray(1) <> CR Then
             MessageBox.Show("Lock byte readout failed! Programmer did not return CR after '.'-command.")
             Return False
         End If
@@ -594,10 +593,10 @@ Public Class AVRflash
         bits2 = rxByteArray(0)
 
         If rxByteArray(1) <> CR Then
-            MessageBox.Show("Low fuse byte readout failed! Programmer did not return CR after '.'-command.")
+            MessageBox.Show("High fuse byte readout failed! Programmer did not return CR after '.'-command.")
             Return False
         End If
-        bits = 0
+        bits = (CLng(bits2) << 8) Or bits1
         Return True
     End Function
 
@@ -610,7 +609,7 @@ Public Class AVRflash
         sendByte(bits)
         flushTX()
         rxByteArray = getByteArray()
-        If rxByteArray(1) <> CR Then
+        If rxByteArray(0) <> CR Then
             MessageBox.Show("Extended fuse byte programming failed! Programmer did not return CR after '.'-command.")
             Return False
         End If
@@ -684,7 +683,7 @@ Public Class AVRflash
 
 
     ''' <summary>
-    ''' Both paths return 0, so a failed load shows only through the message box.
+    ''' Returns False when the programmer did not acknowledge the load, True otherwise.
     ''' </summary>
     Function writeFlashLowByte(ByVal value) As Object
 
@@ -696,9 +695,9 @@ Public Class AVRflash
 
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Writing Flash low byte failed! Programmer did not return CR after 'c'-command.")
-            Return 0
+            Return False
         End If
-        Return 0
+        Return True
     End Function
 
     Function writeFlashHighByte(ByVal value) As Object
@@ -710,9 +709,9 @@ Public Class AVRflash
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Writing Flash high byte failed! Programmer did not return CR after 'C'-command.")
-            Return 0
+            Return False
         End If
-        Return 0
+        Return True
     End Function
 
     Function writeFlashPage() As Object
@@ -742,6 +741,7 @@ Public Class AVRflash
     Function setData(ByVal address As Long, ByVal value As Char) As Object
         If address < 0 Or address >= size Then
             MessageBox.Show("Address outside legal range!")
+            Return 0
         End If
 
         data(address) = value.ToString()
@@ -750,11 +750,11 @@ Public Class AVRflash
     End Function
 
     ''' <summary>
-    ''' ASCIIEncoding replaces every character above 0x7F with '?' (0x3F), so a reply byte only
-    ''' comes through intact when it is in the range 0x00 to 0x7F.
+    ''' Latin-1 maps each character 0x00 to 0xFF to the byte of the same value, so reply bytes
+    ''' above 0x7F come through intact.
     ''' </summary>
     Public Shared Function StrToByteArray(ByVal str As String) As Byte()
-        Dim encoding As New System.Text.ASCIIEncoding()
+        Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
         Return encoding.GetBytes(str)
     End Function
 
