@@ -44,13 +44,13 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Sorting must come before the selection so that index 0 is the first port name in sorted
-    ''' order. The list needs at least one entry, because setting SelectedIndex to 0 on an empty
-    ''' ComboBox throws ArgumentOutOfRangeException. Selecting the item also raises
+    ''' order. With no ports listed nothing is selected, since setting SelectedIndex to 0 on an
+    ''' empty ComboBox throws ArgumentOutOfRangeException. Selecting the item also raises
     ''' SelectedIndexChanged, which copies the name into comm.PortName.
     ''' </summary>
     Private Sub SetDefaults()
         cboPort.Sorted = True
-        cboPort.SelectedIndex = 0
+        If cboPort.Items.Count > 0 Then cboPort.SelectedIndex = 0
     End Sub
 
     ''' <summary>
@@ -149,7 +149,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_unLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_unLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         comm.ClosePort()
     End Sub
 
@@ -172,8 +172,7 @@ Partial Public Class frmMain
         ' This takes whatever name the combo box shows at the moment of opening.
         comm.PortName = cboPort.Text
 
-        comm.OpenPort()
-        success = True
+        success = comm.OpenPort()
 
         If Not success Then
             btnOpen.Enabled = True

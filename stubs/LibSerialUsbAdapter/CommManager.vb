@@ -42,7 +42,8 @@ Public Class CommManager
         StopBits = value
     End Sub
 
-    Public Sub OpenPort()
+    ''' <summary>Opens the port with the line settings; False when it can't be opened.</summary>
+    Public Function OpenPort() As Boolean
         ClosePort()
         Try
             port = New SerialPort(PortName, CInt(BaudRate),
@@ -52,11 +53,13 @@ Public Class CommManager
             port.Open()
             received.Clear()
             poll.Start()
+            Return True
         Catch ex As Exception
             port = Nothing
             MessageBox.Show(PortName & ": " & ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Public Sub ClosePort()
         poll.Stop()

@@ -95,8 +95,8 @@ Module Harness
         Check(WaitFor(Function() Display().Text.Contains(answer)), "no """ & answer & """ after " & command)
     End Sub
 
-    ''' <summary>Presses a button that opens a file dialog and types path into the dialog.</summary>
-    Sub PressWithFile(ByVal name As String, ByVal path As String)
+    ''' <summary>Presses a button that opens a dialog and accepts it, typing path into a file dialog.</summary>
+    Sub PressAndAnswer(ByVal name As String, Optional ByVal path As String = Nothing)
         Dim answered As Boolean = False
         Dim answer As New Timer With {.Interval = 200}
         AddHandler answer.Tick,
@@ -104,7 +104,7 @@ Module Harness
                 For Each dialog As Form In Application.OpenForms
                     If dialog IsNot form AndAlso dialog.Visible AndAlso dialog.AcceptButton IsNot Nothing Then
                         answer.Stop()
-                        dialog.ActiveControl.Text = path
+                        If path IsNot Nothing Then dialog.ActiveControl.Text = path
                         CType(dialog.AcceptButton, Button).PerformClick()
                         answered = True
                         Exit For
@@ -114,7 +114,7 @@ Module Harness
         answer.Start()
         Press(name)
         answer.Stop()
-        Check(answered, "no file dialog after " & name)
+        Check(answered, "no dialog after " & name)
     End Sub
 
 End Module

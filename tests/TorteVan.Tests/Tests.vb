@@ -24,6 +24,14 @@ Module Tests
     End Sub
 
     Public Sub ConnectEnablesAndDisconnectDisablesTheButtons()
+        Shown(Of ComboBox)("cboPort").Items.Add("/dev/ttyUSB9")
+        Combo("cboPort").SelectedItem = "/dev/ttyUSB9"
+        PressAndAnswer("btnOpen")
+        For Each name As String In {"btnGet", "btnSave", "btnReset", "cmdSend", "btnClose"}
+            Check(Not Ctl(Of Button)(name).Enabled, name & " enabled after a failed Anslut")
+        Next
+        Check(Ctl(Of Button)("btnOpen").Enabled, "Anslut disabled after a failed Anslut")
+        Press("btnRefreshPortList")
         Connect()
         For Each name As String In {"btnGet", "btnSave", "btnReset", "cmdSend", "btnClose"}
             Check(Ctl(Of Button)(name).Enabled, name & " disabled after Anslut")
@@ -107,7 +115,7 @@ Module Tests
         Press("btnGet")
         Dim file As String = Path.Combine(Path.GetTempPath(), "tortevan-test.g2")
         IO.File.Delete(file)
-        PressWithFile("btnFileSave", file)
+        PressAndAnswer("btnFileSave", file)
         Check(IO.File.ReadAllText(file).StartsWith("%ALL_SETTINGS,ID=" & Box("tbUnitId").Text & ","), "file holds: " & IO.File.ReadAllText(file))
         Dim id As String = Box("tbUnitId").Text
         Dim speed As Boolean = Ctl(Of CheckBox)("cbSpeed").Checked
@@ -116,7 +124,7 @@ Module Tests
         Ctl(Of CheckBox)("cbSpeed").Checked = Not speed
         Combo("cboPowerSave").SelectedIndex = 0
         Combo("cboAlarmTrigger").SelectedIndex = 0
-        PressWithFile("btnFileOpen", file)
+        PressAndAnswer("btnFileOpen", file)
         CheckText("tbUnitId", id)
         CheckText("tbBatLim", "11.5")
         Check(Ctl(Of CheckBox)("cbSpeed").Checked = speed, "speed alarm not restored")
@@ -224,7 +232,7 @@ Module Tests
     Public Sub OpenTranslatesTheFilesWords()
         Dim file As String = Path.Combine(Path.GetTempPath(), "tortevan-words.g2")
         IO.File.WriteAllText(file, "%ALL_SETTINGS,IGN=ON,ALARM=OFF,OUT=ON,NET=REG_ROAM,SIG=0,LED=ON;")
-        PressWithFile("btnFileOpen", file)
+        PressAndAnswer("btnFileOpen", file)
         CheckText("tbIgn", "PÅ")
         CheckText("tbAlarm", "AV")
         CheckText("tbOutput", "PÅ")
@@ -232,7 +240,7 @@ Module Tests
         CheckText("tbSignal", "0%")
         Check(Combo("cbLed").SelectedIndex = 0 AndAlso Combo("cboPowerSave").SelectedIndex = 1, "LED/POWERSAVE combos")
         IO.File.WriteAllText(file, "%ALL_SETTINGS,NET=NOT REG;")
-        PressWithFile("btnFileOpen", file)
+        PressAndAnswer("btnFileOpen", file)
         CheckText("tbSignal", "0%")
         CheckText("tbNetwork", "Ej registrerad")
     End Sub
