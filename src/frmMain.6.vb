@@ -194,15 +194,14 @@ Partial Public Class frmMain
             constring = constring + ","
             constring = constring + "UNITPIN=" + Me.tbUnitPin.Text
             constring = constring + ","
-            ' A selection is required here; SelectedItem is Nothing when none is made, and calling
-            ' ToString on it throws.
-            If (Me.cbLed.SelectedItem.ToString() = "PÅ") Then
+            ' The shown text is "" while nothing is selected, so an unselected combo writes OFF.
+            If (Me.cbLed.Text = "PÅ") Then
                 constring = constring + "LED=ON"
             Else
                 constring = constring + "LED=OFF"
             End If
             constring = constring + ","
-            If (Me.cboPowerSave.SelectedItem.ToString() = "PÅ") Then
+            If (Me.cboPowerSave.Text = "PÅ") Then
                 constring = constring + "POWERSAVE=ON"
             Else
                 constring = constring + "POWERSAVE=OFF"

@@ -129,6 +129,11 @@ Module Tests
         CheckText("tbBatLim", "11.5")
         Check(Ctl(Of CheckBox)("cbSpeed").Checked = speed, "speed alarm not restored")
         Check(Combo("cboPowerSave").SelectedIndex = 1 AndAlso Combo("cboAlarmTrigger").SelectedIndex = 1, "combos not restored")
+        Combo("cbLed").SelectedIndex = -1
+        Combo("cboPowerSave").SelectedIndex = -1
+        IO.File.Delete(file)
+        PressAndAnswer("btnFileSave", file)
+        Check(IO.File.ReadAllText(file).Contains(",LED=OFF,POWERSAVE=OFF,"), "file saved with nothing chosen holds: " & IO.File.ReadAllText(file))
     End Sub
 
     ' The save checks: each bad value marks its own field and nothing goes to the unit; a
