@@ -399,11 +399,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMap.Click
-        ' The relative path resolves against the current working directory, which may differ from
-        ' the program's folder.
-        WebBrowserMap.Navigate("file:///" & System.IO.Path.GetFullPath(".\map.htm"))
+        ' The page is read from the program's folder, with its placeholders, before it is shown.
         Dim daString As String
-        daString = WebBrowserMap.DocumentText
+        daString = System.IO.File.ReadAllText(System.IO.Path.Combine(Application.StartupPath, "map.htm"))
         ' Every occurrence of "LAT" and "LON" in the page text is replaced with the raw field
         ' text, not just one placeholder.
         daString = daString.Replace("LAT", tbLat.Text)
