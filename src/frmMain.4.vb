@@ -274,6 +274,9 @@ Partial Public Class frmMain
         ' corners has three entries.
         ReDim Preserve corners(2)
         gr_rotated.DrawImage(bm_orig, corners)
+        gr_rotated.Dispose()
+        bm_orig.Dispose()
+        If PictureBoxArrow.Image IsNot Nothing Then PictureBoxArrow.Image.Dispose()
         PictureBoxArrow.Image = bm_rotated
     End Sub
 

@@ -31,8 +31,8 @@ Partial Public Class frmMain
                 tbAlarmNbOne.BackColor = SystemColors.Window
             ElseIf DigiCount = Len(tbAlarmNbOne.Text) - 1 Then 'if only one incorrect value is present
                 ' At most one non-digit is allowed, and only as a leading '+'. For example,
-                ' "+46701234" has 8 digits in 9 characters and passes, while "4670+1234" fails.
-                If tbAlarmNbOne.Text.IndexOf("+") = 0 Then
+                ' "+46701234" has 8 digits in 9 characters and passes, while "4670+1234" or a lone "+" fails.
+                If tbAlarmNbOne.Text.IndexOf("+") = 0 And Len(tbAlarmNbOne.Text) > 1 Then
                     tbAlarmNbOne.BackColor = SystemColors.Window 'the one incorrect value is an allowed leading "+"
                 Else
                     ErrorCount = ErrorCount + 1 'add value if uncorrect characters
@@ -99,8 +99,8 @@ Partial Public Class frmMain
                 tbMinTemp.BackColor = SystemColors.Window
             ElseIf DigiCount = Len(tbMinTemp.Text) - 1 Then 'if only one incorrect value is present
                 ' Only a leading minus is accepted as the single non-digit. For example, "-20"
-                ' passes and "2-0" fails. Decimals are not allowed here.
-                If tbMinTemp.Text.IndexOf("-") = 0 Then
+                ' passes and "2-0" or a lone "-" fails. Decimals are not allowed here.
+                If tbMinTemp.Text.IndexOf("-") = 0 And Len(tbMinTemp.Text) > 1 Then
                     tbMinTemp.BackColor = SystemColors.Window 'change backcolor if the one incorrect value is an allowed "-" else change backcolor to yellow.
                 Else
                     ErrorCount = ErrorCount + 1 'add value if uncorrect characters
@@ -126,7 +126,7 @@ Partial Public Class frmMain
             If DigiCount = Len(tbMaxTemp.Text) Then 'if all numbers are correct, nothing else can be incorrect.
                 tbMaxTemp.BackColor = SystemColors.Window
             ElseIf DigiCount = Len(tbMaxTemp.Text) - 1 Then 'if only one incorrect value is present
-                If tbMaxTemp.Text.IndexOf("-") = 0 Then
+                If tbMaxTemp.Text.IndexOf("-") = 0 And Len(tbMaxTemp.Text) > 1 Then
                     tbMaxTemp.BackColor = SystemColors.Window 'change backcolor if the one incorrect value is an allowed "-" else change backcolor to yellow.
                 Else
                     ErrorCount = ErrorCount + 1 'add value if uncorrect characters
@@ -450,15 +450,15 @@ Partial Public Class frmMain
         ' characters remain, are skipped instead of thrown.
         On Error Resume Next
         If QuoteChar = "" Then QuoteCh = """" Else QuoteCh = QuoteChar
-        ' With SyncTok set and a non-empty ScanString, the holder is loaded without returning a
-        ' token. The value returned from this branch is "Error".
+        ' With SyncTok set, an empty ScanString returns the held remainder. A non-empty one loads
+        ' the holder without returning a token, and "Error" is returned.
         If SyncTok = True Then
             If ScanString = "" Then
                 StrTok = internal_StringHolder
             Else
                 internal_StringHolder = ScanString
+                StrTok = "Error"
             End If
-            StrTok = "Error"
             Exit Function
         End If
         ' An empty token cannot split anything, so the result is "Error" and the holder is left
@@ -507,7 +507,7 @@ Partial Public Class frmMain
                     inQuotes = Not inQuotes
                     If i > 0 Then
                         x = internal_StringHolder.Substring(i - 1, 1)
-                        If x = prevChar Then
+                        If x = EscapeChar Then
                             inQuotes = Not inQuotes
                         End If
                     End If
