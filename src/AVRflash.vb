@@ -61,12 +61,8 @@ Public Class AVRflash
         Do
             If frmMain.comm.Type = LibSerialUsbAdapter.CommManager.MessageType.Incoming Then
                 _myRxBuf &= frmMain.comm.Message    'Add the received chars to the Buffer
-                Select Case frmMain.comm.Message
-                    ' An empty message adds nothing; a bare CR acknowledgement is returned too.
-                    Case ""
-                    Case Else
-                        rxByteBuf.Append(frmMain.comm.Message)
-                End Select
+                ' A bare CR acknowledgement is returned too; callers check for it.
+                rxByteBuf.Append(frmMain.comm.Message)
             End If
 
             ' Once any character is buffered, timerVarPub is zeroed and the loop exits

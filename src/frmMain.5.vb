@@ -437,7 +437,6 @@ Partial Public Class frmMain
         ' to start a scan, then call with an empty ScanString to get each next piece. Only one
         ' scan can be in progress for the whole form at a time.
         Static internal_StringHolder As String
-        Dim prevChar As String
         Dim s As String
         Dim i As Long
         Dim inQuotes As Boolean
@@ -445,7 +444,6 @@ Partial Public Class frmMain
         Dim Quotes As Boolean
         Dim x As String
         s = ""
-        prevChar = ""
         ' Run-time errors, such as Substring running past the end when fewer than Len(Token)
         ' characters remain, are skipped instead of thrown.
         On Error Resume Next
