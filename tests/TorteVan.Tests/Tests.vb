@@ -27,10 +27,7 @@ Module Tests
         Shown(Of ComboBox)("cboPort").Items.Add("/dev/ttyUSB9")
         Combo("cboPort").SelectedItem = "/dev/ttyUSB9"
         PressAndAnswer("btnOpen")
-        For Each name As String In {"btnGet", "btnSave", "btnReset", "cmdSend", "btnClose"}
-            Check(Not Ctl(Of Button)(name).Enabled, name & " enabled after a failed Anslut")
-        Next
-        Check(Ctl(Of Button)("btnOpen").Enabled, "Anslut disabled after a failed Anslut")
+        CheckOnlyAnslutEnabled("a failed Anslut")
         Press("btnRefreshPortList")
         Connect()
         For Each name As String In {"btnGet", "btnSave", "btnReset", "cmdSend", "btnClose"}
@@ -38,10 +35,14 @@ Module Tests
         Next
         Check(Not Ctl(Of Button)("btnOpen").Enabled, "Anslut enabled while open")
         Press("btnClose")
+        CheckOnlyAnslutEnabled("Koppla från")
+    End Sub
+
+    Private Sub CheckOnlyAnslutEnabled(ByVal after As String)
         For Each name As String In {"btnGet", "btnSave", "btnReset", "cmdSend", "btnClose"}
-            Check(Not Ctl(Of Button)(name).Enabled, name & " enabled after Koppla från")
+            Check(Not Ctl(Of Button)(name).Enabled, name & " enabled after " & after)
         Next
-        Check(Ctl(Of Button)("btnOpen").Enabled, "Anslut disabled after Koppla från")
+        Check(Ctl(Of Button)("btnOpen").Enabled, "Anslut disabled after " & after)
     End Sub
 
     Public Sub ManualCommandReachesTheUnitAndClearEmptiesTheWindow()
