@@ -373,7 +373,7 @@ Partial Public Class frmMain
         ' Move back to cbo.
         cboPort.Focus()
     End Sub
-    Private Sub tbAltitude_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbDate.GotFocus
+    Private Sub tbDate_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbDate.GotFocus
         ' Move back to cbo.
         cboPort.Focus()
     End Sub
@@ -413,7 +413,7 @@ Partial Public Class frmMain
         rtbDisplay.Text = ""
     End Sub
 
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
+    Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
         comm.Message = "%RESET"
         comm.WriteData("%RESET")
     End Sub
@@ -534,17 +534,17 @@ Partial Public Class frmMain
     Private Sub btnEnterBoot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         avr.enterProgrammingMode()
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSetAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         avr.setAddress(&H1032)
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLeaveBoot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         avr.leaveProgrammingMode()
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProgrammerVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim versionMajor, versionMinor As Byte
         Dim result As Boolean = avr.programmerSoftwareVersion(versionMajor, versionMinor)
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReadEEPROM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim eepromValue As Byte = avr.readEEPROMByte()
     End Sub
 

@@ -55,8 +55,8 @@ Partial Class frmMain
         Me.GroupBox12 = New System.Windows.Forms.GroupBox()
         Me.btOutOff = New System.Windows.Forms.Button()
         Me.btOutOn = New System.Windows.Forms.Button()
-        Me.tbInvisible2 = New System.Windows.Forms.TextBox()
-        Me.tbInvisible1 = New System.Windows.Forms.TextBox()
+        Me.tbInvisiblePowerSave = New System.Windows.Forms.TextBox()
+        Me.tbInvisibleLed = New System.Windows.Forms.TextBox()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.tbSimPin = New System.Windows.Forms.TextBox()
         Me.GroupBox25 = New System.Windows.Forms.GroupBox()
@@ -601,8 +601,8 @@ Partial Class frmMain
         Me.TabPage2.BackColor = System.Drawing.Color.Transparent
         Me.TabPage2.Controls.Add(Me.GroupBox18)
         Me.TabPage2.Controls.Add(Me.GroupBox12)
-        Me.TabPage2.Controls.Add(Me.tbInvisible2)
-        Me.TabPage2.Controls.Add(Me.tbInvisible1)
+        Me.TabPage2.Controls.Add(Me.tbInvisiblePowerSave)
+        Me.TabPage2.Controls.Add(Me.tbInvisibleLed)
         Me.TabPage2.Controls.Add(Me.GroupBox4)
         Me.TabPage2.Controls.Add(Me.GroupBox25)
         Me.TabPage2.Controls.Add(Me.GroupBox23)
@@ -699,27 +699,27 @@ Partial Class frmMain
         Me.btOutOn.Text = "PÅ"
         Me.btOutOn.UseVisualStyleBackColor = True
         '
-        'tbInvisible2
+        'tbInvisiblePowerSave
         '
-        Me.tbInvisible2.ForeColor = System.Drawing.Color.Red
-        Me.tbInvisible2.Location = New System.Drawing.Point(295, 307)
-        Me.tbInvisible2.MaxLength = 4
-        Me.tbInvisible2.Name = "tbInvisible2"
-        Me.tbInvisible2.Size = New System.Drawing.Size(60, 20)
-        Me.tbInvisible2.TabIndex = 36
-        Me.tbInvisible2.Text = "Invisible2"
-        Me.tbInvisible2.Visible = False
+        Me.tbInvisiblePowerSave.ForeColor = System.Drawing.Color.Red
+        Me.tbInvisiblePowerSave.Location = New System.Drawing.Point(295, 307)
+        Me.tbInvisiblePowerSave.MaxLength = 4
+        Me.tbInvisiblePowerSave.Name = "tbInvisiblePowerSave"
+        Me.tbInvisiblePowerSave.Size = New System.Drawing.Size(60, 20)
+        Me.tbInvisiblePowerSave.TabIndex = 36
+        Me.tbInvisiblePowerSave.Text = "Invisible2"
+        Me.tbInvisiblePowerSave.Visible = False
         '
-        'tbInvisible1
+        'tbInvisibleLed
         '
-        Me.tbInvisible1.ForeColor = System.Drawing.Color.Red
-        Me.tbInvisible1.Location = New System.Drawing.Point(295, 281)
-        Me.tbInvisible1.MaxLength = 4
-        Me.tbInvisible1.Name = "tbInvisible1"
-        Me.tbInvisible1.Size = New System.Drawing.Size(60, 20)
-        Me.tbInvisible1.TabIndex = 35
-        Me.tbInvisible1.Text = "Invisible1"
-        Me.tbInvisible1.Visible = False
+        Me.tbInvisibleLed.ForeColor = System.Drawing.Color.Red
+        Me.tbInvisibleLed.Location = New System.Drawing.Point(295, 281)
+        Me.tbInvisibleLed.MaxLength = 4
+        Me.tbInvisibleLed.Name = "tbInvisibleLed"
+        Me.tbInvisibleLed.Size = New System.Drawing.Size(60, 20)
+        Me.tbInvisibleLed.TabIndex = 35
+        Me.tbInvisibleLed.Text = "Invisible1"
+        Me.tbInvisibleLed.Visible = False
         '
         'GroupBox4
         '

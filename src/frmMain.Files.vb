@@ -53,8 +53,8 @@ Partial Public Class frmMain
                 parseToken(strContents, "UNITPIN=", tbUnitPin, False)
                 ' LED, POWERSAVE and the alarm flags land in hidden text boxes as raw ON/OFF/H/L
                 ' text. After the loop they are turned into combo and checkbox states.
-                parseToken(strContents, "LED=", tbInvisible1, False)
-                parseToken(strContents, "POWERSAVE=", tbInvisible2, False)
+                parseToken(strContents, "LED=", tbInvisibleLed, False)
+                parseToken(strContents, "POWERSAVE=", tbInvisiblePowerSave, False)
                 parseToken(strContents, "ALARM_NO1=", tbAlarmNbOne, False)
                 parseToken(strContents, "IMEI=", tbImei, False)
                 parseToken(strContents, "SIG=", tbSignal, False)
@@ -84,12 +84,12 @@ Partial Public Class frmMain
             ' including a missing key, selects index 1. Saving tests the selected item's text
             ' against "PÅ", so item 0 of these combos must read "PÅ" for the value to survive a
             ' load and save.
-            If (String.Compare(tbInvisible1.Text, "ON") = 0) Then
+            If (String.Compare(tbInvisibleLed.Text, "ON") = 0) Then
                 cbLed.SelectedIndex = 0
             Else
                 cbLed.SelectedIndex = 1
             End If
-            If (String.Compare(tbInvisible2.Text, "ON") = 0) Then
+            If (String.Compare(tbInvisiblePowerSave.Text, "ON") = 0) Then
                 cboPowerSave.SelectedIndex = 0
             Else
                 cboPowerSave.SelectedIndex = 1

@@ -35,10 +35,10 @@ Partial Public Class frmMain
     End Property
 
     ''' <summary>
-    ''' This keeps comm in step with the chosen port between opens. cmdOpen_Click_1 copies
+    ''' This keeps comm in step with the chosen port between opens. btnOpen_Click copies
     ''' cboPort.Text again just before opening.
     ''' </summary>
-    Private Sub cboPort_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPort.SelectedIndexChanged
+    Private Sub cboPort_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPort.SelectedIndexChanged
         comm.PortName = cboPort.Text
     End Sub
 
@@ -65,7 +65,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' These are the controls that need an open port. The form's Load handler calls this, and so
-    ''' does cmdClose_Click_1 after the port is closed.
+    ''' does btnClose_Click after the port is closed.
     ''' </summary>
     Private Sub SetControlState()
         cmdSend.Enabled = False
@@ -105,7 +105,7 @@ Partial Public Class frmMain
         tbUnitPin.ForeColor = Color.Red
         tbSimPin.ForeColor = Color.Red
         tbBatLim.ForeColor = Color.Red
-        ' Get, save and reset need an open port. cmdOpen_Click_1 enables them and cmdClose_Click_1
+        ' Get, save and reset need an open port. btnOpen_Click enables them and btnClose_Click
         ' disables them again.
         btnGet.Enabled = False
         btnSave.Enabled = False
@@ -149,7 +149,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_unLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
+    Private Sub frmMain_FormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         comm.ClosePort()
     End Sub
 
@@ -159,7 +159,7 @@ Partial Public Class frmMain
     ''' the display window are assigned before OpenPort, so the port opens with them and its output
     ''' goes to rtbDisplay.
     ''' </summary>
-    Private Sub cmdOpen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
+    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
         Dim i As Integer = 0
         Dim success As Boolean = False
 
@@ -189,7 +189,7 @@ Partial Public Class frmMain
             btnSave.Enabled = True
             btnReset.Enabled = True
         End If
-        ' Message and Type are set before each WriteData call, the same way cmdSend_Click_1 does
+        ' Message and Type are set before each WriteData call, the same way cmdSend_Click does
         ' it.
         comm.Message = " "
         comm.Type = CommManager.MessageType.Normal
@@ -200,7 +200,7 @@ Partial Public Class frmMain
     ''' The buttons are reset before ClosePort. SetControlState then disables send and close, which
     ''' leaves only open available.
     ''' </summary>
-    Private Sub cmdClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         btnOpen.Enabled = True
         btnGet.Enabled = False
         btnSave.Enabled = False
@@ -213,11 +213,11 @@ Partial Public Class frmMain
     ''' The text is passed on exactly as typed, with no check for an empty box or for the command's
     ''' format.
     ''' </summary>
-    Private Sub cmdSend_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
+    Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
         'Send data in the send textbox
         comm.Message = txtSend.Text
 
-        ' Type is set after Message and before WriteData, the same order cmdOpen_Click_1 uses.
+        ' Type is set after Message and before WriteData, the same order btnOpen_Click uses.
         comm.Type = CommManager.MessageType.Normal
         comm.WriteData(txtSend.Text)
         'Set focus back to the send textbox

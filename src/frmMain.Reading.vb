@@ -37,8 +37,8 @@ Partial Public Class frmMain
         tbUnitId.Text = ""
         tbUnitPin.Text = ""
         tbSimPin.Text = ""
-        tbInvisible1.Text = ""
-        tbInvisible2.Text = ""
+        tbInvisibleLed.Text = ""
+        tbInvisiblePowerSave.Text = ""
         tbInvisibleInput.Text = ""
         tbInvisibleTemp.Text = ""
         tbInvisibleSpeed.Text = ""
@@ -81,8 +81,8 @@ Partial Public Class frmMain
             parseToken(token, "ID=", tbUnitId, True)
             parseToken(token, "SIMPIN=", tbSimPin, True)
             parseToken(token, "UNITPIN=", tbUnitPin, True)
-            parseToken(token, "LED=", tbInvisible1, True)
-            parseToken(token, "POWERSAVE=", tbInvisible2, True)
+            parseToken(token, "LED=", tbInvisibleLed, True)
+            parseToken(token, "POWERSAVE=", tbInvisiblePowerSave, True)
             parseToken(token, "ALARM_NO1=", tbAlarmNbOne, True)
             parseToken(token, "IMEI=", tbImei, True)
             parseToken(token, "SIG=", tbSignal, True)
@@ -109,15 +109,15 @@ Partial Public Class frmMain
             PictureBoxArrow.Visible = True
         End If
 
-        If String.Compare(tbInvisible1.Text, "ON") = 0 Then
+        If String.Compare(tbInvisibleLed.Text, "ON") = 0 Then
             cbLed.SelectedIndex = 0 'pos 0 ON
-        ElseIf String.Compare(tbInvisible1.Text, "OFF") = 0 Then
+        ElseIf String.Compare(tbInvisibleLed.Text, "OFF") = 0 Then
             cbLed.SelectedIndex = 1 'pos 1 OFF
         End If
 
-        If String.Compare(tbInvisible2.Text, "ON") = 0 Then
+        If String.Compare(tbInvisiblePowerSave.Text, "ON") = 0 Then
             cboPowerSave.SelectedIndex = 0 'pos 0 ON
-        ElseIf String.Compare(tbInvisible2.Text, "OFF") = 0 Then
+        ElseIf String.Compare(tbInvisiblePowerSave.Text, "OFF") = 0 Then
             cboPowerSave.SelectedIndex = 1 'pos 1 OFF
         End If
 
@@ -280,7 +280,7 @@ Partial Public Class frmMain
         PictureBoxArrow.Image = bm_rotated
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOpenFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "Firmware (*.fw)|*.fw"
@@ -326,7 +326,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDownloadFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Try
             DownloadFile("http://www.tracker-vendor.example/firmware/G2_v100.fw", My.Application.Info.DirectoryPath & "\G2_v100.fw")

@@ -60,8 +60,8 @@ Partial Public Class frmMain
     Friend WithEvents ButtonAuto As Button
     Friend WithEvents Timer2 As Timer
     Friend WithEvents tbSimPin As TextBox
-    Friend WithEvents tbInvisible1 As TextBox
-    Friend WithEvents tbInvisible2 As TextBox
+    Friend WithEvents tbInvisibleLed As TextBox
+    Friend WithEvents tbInvisiblePowerSave As TextBox
     Friend WithEvents ButtonTestSms As Button
     Friend WithEvents btOutOn As Button
     Friend WithEvents btOutOff As Button
