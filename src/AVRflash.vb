@@ -52,7 +52,7 @@ Public Class AVRflash
         Dim rxByteBuf As New System.Text.StringBuilder("")
 
         ' Clearing _myRxBuf first means it holds only this reply.
-        flushTX()
+        flushRX()
         frmMain.timerVarPub = DEFAULT_TIMEOUT_VALUE     'set how long the waiting for a response should be
         frmMain.timerVar = DEFAULT_TIMEOUT_VALUE
         frmMain.Timer1.Start()                  'Start the Timer
@@ -85,7 +85,7 @@ Public Class AVRflash
         frmMain.comm.CurrentTransmissionType = LibSerialUsbAdapter.CommManager.TransmissionType.Text     'Set Transmission mode to Text
         frmMain.comm.Message = sendString
         frmMain.comm.WriteData(sendString)
-        flushTX()
+        flushRX()
 
         Return 0
     End Function
@@ -103,14 +103,14 @@ Public Class AVRflash
     ''' <summary>
     ''' Clears only the receive text buffer; nothing is sent.
     ''' </summary>
-    Function flushTX() As Object
+    Function flushRX() As Object
         _myRxBuf = ""
         Return 0
     End Function
 
     Public Function enterProgrammingMode() As Boolean
         sendByte("P")                           'enter programming mode command
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()                                'read the response of the programmer
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Entering programming mode failed! Programmer did not return CR after 'P'-command.")
@@ -120,7 +120,7 @@ Public Class AVRflash
     End Function
 
     Public Function leaveProgrammingMode() As Boolean
-        flushTX()
+        flushRX()
         sendByte("L")                           'leave programming mode command
         rxByteArray = getByteArray()                              'leaving successful?
         If rxByteArray(0) <> CR Then
@@ -133,7 +133,7 @@ Public Class AVRflash
 
     Public Function chipErase() As Boolean
         sendByte("e")                           'erase the chip - otherwise writing would fail!
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Chip erase failed! Programmer did not return CR after 'e'-command.")
@@ -150,7 +150,7 @@ Public Class AVRflash
         sendByte(pos)
         sendByte(&H0)
 
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         ' Byte 0 of the reply is the value and byte 1 the CR.
         value = rxByteArray(0)
@@ -163,7 +163,7 @@ Public Class AVRflash
 
     Public Function readSignature(ByRef sig0, ByRef sig1, ByRef sig2) As Boolean
         sendByte("s")
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         ' The signature bytes arrive in the order sig2, sig1, sig0.
         sig2 = rxByteArray(0)
@@ -226,7 +226,7 @@ Public Class AVRflash
         sendByte("D")                           'Begin EEPROM write
         sendByteHex(value)
 
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
 
         If rxByteArray(0) <> CR Then
@@ -243,9 +243,8 @@ Public Class AVRflash
             MessageBox.Show("Programmer pagesize is not set!")
             Return False
         End If
-        Dim pagemode As Boolean
+        Dim autoIncrement As Boolean
         Dim addresses As Long = start
-        Dim lowAddr As Long
         Dim end_ As Long = _end
         Dim myAddress As Long
         Dim tempAddr As Long
@@ -253,12 +252,12 @@ Public Class AVRflash
         ' A 'Y' reply means the programmer increments the address after each access, so setAddress
         ' is only needed once.
         sendByte("a")                           'Check for address autoincrement
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) = Asc("Y") Then
-            pagemode = True
+            autoIncrement = True
         Else
-            pagemode = False
+            autoIncrement = False
         End If
 
         'Align the address
@@ -287,7 +286,7 @@ Public Class AVRflash
 
         'Address is aligned to two bytes, the word can be written without problems
         Do
-            If pagemode = False Then
+            If autoIncrement = False Then
                 setAddress(tempAddr >> 1)       'If Flashaddress is not automatically incremented, reset the address
             End If
             ' The body always runs once, even when end_ equals the start, because the condition is
@@ -334,21 +333,20 @@ Public Class AVRflash
         If pagesize = -1 Then
             MessageBox.Show("Programmer pagesize is not set!")
         End If
-        Dim pagemode As Boolean
+        Dim autoIncrement As Boolean
         Dim addresses As Long = start
-        Dim lowAddr As Long
         Dim end_ As Long = _end
         Dim data As Char
         Dim myAddress As Long
         Dim tempAddr As Long
 
         sendByte("a")                           'Check for address autoincrement
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) = Asc("Y") Then
-            pagemode = True
+            autoIncrement = True
         Else
-            pagemode = False
+            autoIncrement = False
         End If
 
         'Reset flash address to 0
@@ -359,7 +357,7 @@ Public Class AVRflash
         If tempAddr And 1 Then                          'if the address is odd
             ' An odd start reads one word and keeps only byte 0, stored at the odd address.
             sendByte("R")                               'read one byte from Flash
-            flushTX()
+            flushRX()
             rxByteArray = getByteArray()
             data = System.Convert.ToChar(rxByteArray(0))
             setData(tempAddr, data)                     'and store it at the address saved before
@@ -367,12 +365,12 @@ Public Class AVRflash
         End If
 
         Do
-            If pagemode = False Then                    'If not, reset the address
+            If autoIncrement = False Then                    'If not, reset the address
                 setAddress(tempAddr >> 1)
             End If
 
             sendByte("R")                               'send read-command to programmer
-            flushTX()
+            flushRX()
             rxByteArray = getByteArray()                  'and get response
             ' The reply carries the high byte first. Byte 0 is stored at the odd address tempAddr
             ' + 1 and byte 1 at the even address tempAddr.
@@ -389,7 +387,7 @@ Public Class AVRflash
 
         If tempAddr = end_ Then                         'if the last address isn't read yet
             sendByte("R")                               'read low-byte of the last address
-            flushTX()
+            flushRX()
             rxByteArray = getByteArray()
             data = System.Convert.ToChar(rxByteArray(1))                   'save it
             setData(tempAddr, data)
@@ -398,20 +396,19 @@ Public Class AVRflash
     End Function
 
     Public Function writeEEPROM() As Boolean
-        Dim pagemode As Boolean
+        Dim autoIncrement As Boolean
         Dim addresses As Long = start
-        Dim lowAddr As Long
         Dim end_ As Long = _end
         Dim myAddress As Long
         Dim tempAddr As Long
 
         sendByte("a")                           'Check for address autoincrement
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) = Asc("Y") Then
-            pagemode = True
+            autoIncrement = True
         Else
-            pagemode = False
+            autoIncrement = False
         End If
 
         ' EEPROM addresses are bytes, so unlike flash there is no shift by one.
@@ -422,14 +419,14 @@ Public Class AVRflash
         ' end_ is inclusive. The loop handles end_ - addresses + 1 bytes, and with both at 0 it
         ' still writes one byte.
         Do
-            If pagemode = False Then
+            If autoIncrement = False Then
                 setAddress(tempAddr)
             End If
 
             sendByte("D")                           'Begin EEPROM write
 
             sendByte(getData(tempAddr))
-            flushTX()
+            flushRX()
             rxByteArray = getByteArray()
 
             If rxByteArray(0) <> CR Then
@@ -445,9 +442,8 @@ Public Class AVRflash
     End Function
 
     Public Function readEEPROM() As Boolean
-        Dim pagemode As Boolean
+        Dim autoIncrement As Boolean
         Dim addresses As Long = start
-        Dim lowAddr As Long
         Dim end_ As Long = _end
         Dim data As Char
         Dim myAddress As Long
@@ -455,12 +451,12 @@ Public Class AVRflash
 
 
         sendByte("a")                           'Check for address autoincrement
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) = Asc("Y") Then
-            pagemode = True
+            autoIncrement = True
         Else
-            pagemode = False
+            autoIncrement = False
         End If
 
         myAddress = addresses
@@ -468,12 +464,13 @@ Public Class AVRflash
         tempAddr = addresses
 
         Do
-            If pagemode = False Then
+            If autoIncrement = False Then
                 setAddress(tempAddr)
             End If
-            ' 'd' reads one byte at the current address, which advances automatically in pagemode.
+            ' 'd' reads one byte at the current address, which advances by itself when
+            ' autoIncrement is set.
             sendByte("d")
-            flushTX()
+            flushRX()
             rxByteArray = getByteArray()
             data = System.Convert.ToChar(rxByteArray(0))
             setData(tempAddr, data)
@@ -486,7 +483,7 @@ Public Class AVRflash
 
     Public Function readEEPROMByte() As Byte
         sendByte("d")
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         Return rxByteArray(0)
     End Function
@@ -500,7 +497,7 @@ Public Class AVRflash
         sendByte(&HE0)
         sendByte(&H0)
         sendByte(bits)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Writing lock bits failed! Programmer did not return CR after '.'-command.")
@@ -516,7 +513,7 @@ Public Class AVRflash
         sendByte(&H0)
         sendByte(&H0)
         sendByte(&H0)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         ' Like the fuse readers, the lock value and the CR come in one reply.
         bits = rxByteArray(0)
@@ -536,7 +533,7 @@ Public Class AVRflash
         ' The low fuse goes first. For example, bits = &HD9E1 sends &HE1 here and &HD9 as the high
         ' fuse.
         sendByte(bits And &HFF)
-        flushTX()
+        flushRX()
 
         ' The high fuse is only sent if the low fuse was acknowledged.
         rxByteArray = getByteArray()
@@ -551,7 +548,7 @@ Public Class AVRflash
         sendByte(&H0)
         ' This is not masked, so bits must fit in 16 bits or more than 8 bits are passed on.
         sendByte(bits >> 8)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("High fuse byte programming failed! Programmer did not return CR after '.'-command.")
@@ -570,7 +567,7 @@ Public Class AVRflash
         sendByte(&H0)
         sendByte(&H0)
         sendByte(&H0)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         bits1 = rxByteArray(0)
         If rxByteArray(1) <> CR Then
@@ -584,7 +581,7 @@ Public Class AVRflash
         sendByte(&H8)
         sendByte(&H0)
         sendByte(&H0)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         bits2 = rxByteArray(0)
 
@@ -603,7 +600,7 @@ Public Class AVRflash
         sendByte(&HA4)
         sendByte(&H0)
         sendByte(bits)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Extended fuse byte programming failed! Programmer did not return CR after '.'-command.")
@@ -619,7 +616,7 @@ Public Class AVRflash
         sendByte(&H8)
         sendByte(&H0)
         sendByte(&H0)
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         bits = rxByteArray(0)
 
@@ -632,7 +629,7 @@ Public Class AVRflash
 
     Public Function programmerSoftwareVersion(ByRef major, ByRef minor) As Boolean
         sendByte("V")
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         ' With fewer than two reply bytes, major and minor keep the caller's values and True is
         ' still returned.
@@ -645,7 +642,7 @@ Public Class AVRflash
 
     Public Function programmerHardwareVersion(ByRef major, ByRef minor) As Boolean
         sendByte("v")
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray.Length > 1 Then
             major = rxByteArray(0)
@@ -664,7 +661,7 @@ Public Class AVRflash
         Dim lowbyte As Int32 = address And &HFF  'Split up 16bit address...
         sendByteHex(highbyte)               '...into low and high byte
         sendByteHex(lowbyte)                '...and send that to programmer
-        flushTX()                       'Get the response
+        flushRX()                       'Get the response
         rxByteArray = getByteArray()
         If rxByteArray.Length > 0 Then
             If rxByteArray(0) <> CR Then
@@ -686,7 +683,7 @@ Public Class AVRflash
         sendByte("c")                        'Send load flash low byte command
         sendByte(value)
 
-        flushTX()                   'READING AS TEXT, WAIT FOR A RETURN 
+        flushRX()                   'READING AS TEXT, WAIT FOR A RETURN 
         rxByteArray = getByteArray()
 
         If rxByteArray(0) <> CR Then
@@ -701,7 +698,7 @@ Public Class AVRflash
         sendByte("C")                        'Send load flash high byte command
         sendByte(value)
 
-        flushTX()                   'READING AS TEXT, WAIT FOR A RETURN 
+        flushRX()                   'READING AS TEXT, WAIT FOR A RETURN 
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Writing Flash high byte failed! Programmer did not return CR after 'C'-command.")
@@ -713,7 +710,7 @@ Public Class AVRflash
     Function writeFlashPage() As Object
         sendByte("m")
 
-        flushTX()
+        flushRX()
         rxByteArray = getByteArray()
         If rxByteArray(0) <> CR Then
             MessageBox.Show("Writing Flash page failed! Programmer did not return CR after 'm'-command.")
@@ -740,7 +737,7 @@ Public Class AVRflash
             Return 0
         End If
 
-        data(address) = value.ToString()
+        data(address) = value
 
         Return 0
     End Function
