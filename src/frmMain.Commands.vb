@@ -572,7 +572,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        Dim returnMsg As String
         Dim checkOK As Boolean = checkDataToSend()
         If checkOK = True Then
             ' Get and Save are disabled while the save exchange runs, so neither command can be
@@ -675,7 +674,7 @@ Partial Public Class frmMain
             strBuildStr &= ";"
 
             ' The reply is expected to be "SAVE_SUCCESS;".
-            returnMsg = getAllSettings(60, strBuildStr.ToString(), "SAVE_SUCCESS;")
+            getAllSettings(60, strBuildStr, "SAVE_SUCCESS;")
 
         End If
         ' Reached whether the check passed or failed, so both buttons are always re-enabled.

@@ -160,7 +160,6 @@ Partial Public Class frmMain
     ''' goes to rtbDisplay.
     ''' </summary>
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
-        Dim i As Integer = 0
         Dim success As Boolean = False
 
         comm.Parity = "None"

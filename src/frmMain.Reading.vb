@@ -357,8 +357,8 @@ Partial Public Class frmMain
                 myRxBuffer.AppendText(comm.Message)
 
                 If myRxBuffer.Text.IndexOf(";") > 0 Then
-                    tbOutput.Text = String.Copy(myRxBuffer.Text)
-                    tbOutput.Text = tbOutput.Text.Substring(myRxBuffer.Text.ToString.IndexOf(";") - answerLength, answerLength)
+                    tbOutput.Text = myRxBuffer.Text
+                    tbOutput.Text = tbOutput.Text.Substring(myRxBuffer.Text.IndexOf(";") - answerLength, answerLength)
                     timerVar = 0
                 End If
 

@@ -1,4 +1,4 @@
-' One short test a job of the window, then the rules the jobs rest on. They run in this order
+' First a short test of each thing the window does, then the rules those rest on. They run in this order
 ' against one unit stand-in, which starts with its own settings.
 Module Tests
 
